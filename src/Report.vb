@@ -131,10 +131,10 @@ Public Class report
                 Dim tempVal As String = row(colIdx)
                 tempVal = tempVal.Replace("*", "")
                 If (tempVal.Contains("/")) Then
-                    Dim splitVal As String = tempVal.Substring(0, tempVal.IndexOf("/"))
+                    tempVal = tempVal.Substring(0, tempVal.IndexOf("/"))
                 End If
-                ' Stars are stripped first and anything still not numeric is skipped, so "45",
-                ' "12*" and "DNB" sum to 57.
+                ' Stars and anything from "/" on are stripped first and anything still not numeric
+                ' is skipped, so "45", "12*", "3/45" and "DNB" sum to 60.
                 If (IsNumeric(tempVal)) Then
                     calcValues(colIdx) += tempVal
                 End If
@@ -159,7 +159,7 @@ Public Class report
                 Dim tempVal As String = row(colIdx)
                 tempVal = tempVal.Replace("*", "")
                 If (tempVal.Contains("/")) Then
-                    Dim splitVal As String = tempVal.Substring(0, tempVal.IndexOf("/"))
+                    tempVal = tempVal.Substring(0, tempVal.IndexOf("/"))
                 End If
                 If (IsNumeric(tempVal)) Then
                     rowCount += 1
@@ -167,7 +167,7 @@ Public Class report
                 End If
             End If
         Next
-        ' The same rows average 57 / 2 = 28.5; with no numeric value this is 0 / 0, giving NaN.
+        ' The same rows average 60 / 3 = 20; with no numeric value this is 0 / 0, giving NaN.
         Dim avg As Double = Math.Round(calcValues(colIdx) / rowCount, 2)
         calcValues(colIdx) = avg
         Return True
@@ -188,9 +188,10 @@ Public Class report
                 Dim tempVal As String = row(colIdx)
                 tempVal = tempVal.Replace("*", "")
                 If (tempVal.Contains("/")) Then
-                    Dim splitVal As String = tempVal.Substring(0, tempVal.IndexOf("/"))
+                    tempVal = tempVal.Substring(0, tempVal.IndexOf("/"))
                 End If
-                ' The comparison is exact after removing "*", so counting "0" also counts "0*".
+                ' The comparison is exact after removing "*" and anything from "/" on, so counting "0"
+                ' also counts "0*" and "0/12".
                 If (tempVal.Equals(countingValue)) Then
                     calcValues(colIdx) += 1
                 End If
