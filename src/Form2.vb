@@ -40,7 +40,8 @@ Public Class Form2
 
     Public Sub loadAllPlayers()
         Dim path As String = Application.StartupPath & "\Data\"
-        ' This call runs outside the per-file Try, so a missing Data folder is not caught here.
+        ' A missing Data folder leaves the lists empty.
+        If Not Directory.Exists(path) Then Return
         Dim filesArray As String() = Directory.GetFiles(path)
         Dim eachFile As String
         For Each eachFile In filesArray
@@ -51,24 +52,24 @@ Public Class Form2
                 Dim playerName As String
                 Dim playerTeam As String
                 ' Name is the text between the last "\" and the last ","; team is the text after
-                ' the first "," in the full path, up to the last ".". For example,
+                ' that last ",", up to the last ".". For example,
                 ' "...\Data\Name,Team.txt" gives "Name" and "Team".
                 playerName = eachFile.Substring(eachFile.LastIndexOf("\") + 1)
                 playerName = playerName.Substring(0, playerName.LastIndexOf(","))
-                playerTeam = eachFile.Substring(eachFile.IndexOf(",") + 1)
+                playerTeam = eachFile.Substring(eachFile.LastIndexOf(",") + 1)
                 playerTeam = playerTeam.Substring(0, playerTeam.LastIndexOf("."))
                 Dim tempPlayer As New Player(playerName, playerTeam)
                 'Read each player's games from the player's file in the Data folder
-                Dim playerReader As New System.IO.StreamReader(eachFile)
-                Do While playerReader.Peek <> -1
-                    Dim lineRead As String = playerReader.ReadLine
-                    gameArray = lineRead.Split(New Char() {"|"c})
-                    ' The game key is the first two "|" fields joined by a space. Common games are
-                    ' found by exact, case-sensitive string match, so both files must write these
-                    ' fields identically.
-                    tempPlayer.allGames.Add(gameArray(0) + " " + gameArray(1))
-                Loop
-                playerReader.Close()
+                Using playerReader As New System.IO.StreamReader(eachFile)
+                    Do While playerReader.Peek <> -1
+                        Dim lineRead As String = playerReader.ReadLine
+                        gameArray = lineRead.Split(New Char() {"|"c})
+                        ' The game key is the first two "|" fields joined by a space. Common games are
+                        ' found by exact, case-sensitive string match, so both files must write these
+                        ' fields identically.
+                        tempPlayer.allGames.Add(gameArray(0) + " " + gameArray(1))
+                    Loop
+                End Using
                 allPlayers.Add(tempPlayer)
             Catch ex As Exception
             End Try

@@ -53,6 +53,7 @@ Public Class Player
         While myFile.Peek <> -1
             rawTextList.Add(myFile.ReadLine())
         End While
+        myFile.Close()
         Dim runsLine As String()
         Dim lastLine As String()
         Try
