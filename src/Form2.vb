@@ -4,14 +4,14 @@ Public Class Form2
     Private m_Dragging As Boolean
     Private m_DragStart As Point
 
-    Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub Form2_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseDown
         ' Capture keeps mouse moves coming to the form even when the cursor leaves it mid-drag.
         Capture = True
         m_DragStart = e.Location
         m_Dragging = True
     End Sub
 
-    Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub Form2_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseMove
         If m_Dragging Then
             Location += New Size( _
                 e.Location.X - _
@@ -21,14 +21,14 @@ Public Class Form2
         End If
     End Sub
 
-    Private Sub Form1_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseUp
+    Private Sub Form2_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseUp
         If m_Dragging Then
             Capture = False
             m_Dragging = False
         End If
     End Sub
 
-    Private Sub Form1_DragEnter(ByVal sender As Object, ByVal e As DragEventArgs) Handles MyBase.DragEnter
+    Private Sub Form2_DragEnter(ByVal sender As Object, ByVal e As DragEventArgs) Handles MyBase.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.Copy
         End If
