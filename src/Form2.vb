@@ -49,16 +49,16 @@ Public Class Form2
             ' that whole player.
             Try
                 Dim gameArray As String()
+                Dim playerId As String
                 Dim playerName As String
-                Dim playerTeam As String
-                ' Name is the text between the last "\" and the last ","; team is the text after
+                ' Id is the text between the last "\" and the last ","; name is the text after
                 ' that last ",", up to the last ".". For example,
-                ' "...\Data\Name,Team.txt" gives "Name" and "Team".
-                playerName = eachFile.Substring(eachFile.LastIndexOf("\") + 1)
-                playerName = playerName.Substring(0, playerName.LastIndexOf(","))
-                playerTeam = eachFile.Substring(eachFile.LastIndexOf(",") + 1)
-                playerTeam = playerTeam.Substring(0, playerTeam.LastIndexOf("."))
-                Dim tempPlayer As New Player(playerName, playerTeam)
+                ' "...\Data\Id,Name.dat" gives "Id" and "Name".
+                playerId = eachFile.Substring(eachFile.LastIndexOf("\") + 1)
+                playerId = playerId.Substring(0, playerId.LastIndexOf(","))
+                playerName = eachFile.Substring(eachFile.LastIndexOf(",") + 1)
+                playerName = playerName.Substring(0, playerName.LastIndexOf("."))
+                Dim tempPlayer As New Player(playerId, playerName)
                 'Read each player's games from the player's file in the Data folder
                 Using playerReader As New System.IO.StreamReader(eachFile)
                     Do While playerReader.Peek <> -1
