@@ -45,7 +45,7 @@ Public Class Player
         'Read the file provided
         Dim myFile As StreamReader
         Dim rawTextList As ArrayList = New ArrayList()
-        Dim runs As String = ""
+        Dim era As String = ""
         ' A missing file throws here, outside the Try; an empty file or a malformed line returns
         ' "".
         myFile = New StreamReader(appPath + getFileName() + ".dat")
@@ -54,15 +54,15 @@ Public Class Player
             rawTextList.Add(myFile.ReadLine())
         End While
         myFile.Close()
-        Dim runsLine As String()
+        Dim firstLine As String()
         Dim lastLine As String()
         Try
-            runsLine = (rawTextList(0).ToString().Split("|"))
+            firstLine = (rawTextList(0).ToString().Split("|"))
             lastLine = (rawTextList(rawTextList.Count() - 1).ToString().Split("|"))
-            runs = " (" + runsLine(1).Split(" ")(2).Trim() + " - " + lastLine(1).Split(" ")(2).Trim() + ")"
+            era = " (" + firstLine(1).Split(" ")(2).Trim() + " - " + lastLine(1).Split(" ")(2).Trim() + ")"
         Catch ex As Exception
         End Try
 
-        Return runs
+        Return era
     End Function
 End Class
