@@ -101,10 +101,9 @@ Public Class Form2
                     End If
                 End If
             Next
-            Dim k = "TESTs: " + testCtr.ToString + vbNewLine + _
+            lblDetails.Text = "TESTs: " + testCtr.ToString + vbNewLine + _
             "ODIs: " + odiCtr.ToString + vbNewLine + _
             "T20s: " + t20Ctr.ToString + vbNewLine
-            lblDetails.Text = k
         Catch ex As Exception
             MsgBox("Select 1 player from each list")
         End Try

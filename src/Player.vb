@@ -17,8 +17,7 @@ Public Class Player
     End Function
 
     Function getFileName() As String
-        Dim fileName As String = id + "," + name
-        Return fileName
+        Return id + "," + name
     End Function
     ''' <summary>
     ''' Equal by id alone; Nothing or a non-Player throws inside the Try and gives False.

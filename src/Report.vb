@@ -98,10 +98,9 @@ Public Class report
             Return Nothing
         End If
         Dim colIdx As Integer = getColumnIdx(header)
-        Dim r As String = ""
         If (colIdx < 0) Then
             'header is not available
-            Return r
+            Return ""
         End If
         Try
             Dim row As ArrayList = rows(rowIdx)
