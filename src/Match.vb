@@ -1,4 +1,4 @@
-Public Class [Match]
+Public Class Match
     Public name As String = ""
     Public id As String = ""
     Sub New(ByVal i As String, ByVal n As String)
@@ -14,7 +14,7 @@ Public Class [Match]
     Public Overrides Function Equals(obj As Object) As Boolean
 
         Try
-            Dim s As [Match] = obj
+            Dim s As Match = obj
             If (s.id.Equals(id)) Then
                 Return True
             End If

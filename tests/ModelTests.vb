@@ -12,13 +12,13 @@ Public Class ModelTests
 
     <Fact>
     Public Sub MatchAndPlayerAreEqualByIdAlone()
-        Assert.True(New [Match]("1", "Final").Equals(New [Match]("1", "Decider")))
-        Assert.False(New [Match]("1", "Final").Equals(New [Match]("2", "Final")))
-        Assert.False(New [Match]("1", "Final").Equals(Nothing))
-        Assert.False(New [Match]("1", "Final").Equals(New Player("1", "Final")))
+        Assert.True(New Match("1", "Final").Equals(New Match("1", "Decider")))
+        Assert.False(New Match("1", "Final").Equals(New Match("2", "Final")))
+        Assert.False(New Match("1", "Final").Equals(Nothing))
+        Assert.False(New Match("1", "Final").Equals(New Player("1", "Final")))
         Assert.True(New Player("1", "Tom Ashdown").Equals(New Player("1", "T Ashdown")))
         Assert.False(New Player("1", "Tom Ashdown").Equals(New Player("2", "Tom Ashdown")))
         Assert.False(New Player("1", "Tom Ashdown").Equals(Nothing))
-        Assert.False(New Player("1", "Tom Ashdown").Equals(New [Match]("1", "Tom Ashdown")))
+        Assert.False(New Player("1", "Tom Ashdown").Equals(New Match("1", "Tom Ashdown")))
     End Sub
 End Class
